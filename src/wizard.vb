@@ -156,8 +156,8 @@ Public Class wizard
                 tempIterator += 1
             ElseIf helpEntry.Contains("<ss_info>") Then
                 ' Text accumulates with +=, so several lines for one slot are joined. Every info,
-                ' description and long-description line gets the marker appended, but titles do
-                ' not.
+                ' description and long-description line ends with the marker, which loadWizardPage
+                ' turns into a line break; titles do not get it.
                 infoList(formNumber, tempIterator) += helpEntry.Replace("<ss_info>", String.Empty) + overrideChar
             ElseIf helpEntry.Contains("<ss_title>") Then
                 titleList(formNumber, tempIterator) += helpEntry.Replace("<ss_title>", String.Empty)
@@ -195,7 +195,7 @@ Public Class wizard
                 infoBoxList(formNumber, ctr) = New RichTextBox
                 AddHandler infoBoxList(formNumber, ctr).LinkClicked, AddressOf OpenLink
                 WizardPanel.Controls.Add(infoBoxList(formNumber, ctr))
-                infoBoxList(formNumber, ctr).Text = infoList(formNumber, ctr)
+                infoBoxList(formNumber, ctr).Text = infoList(formNumber, ctr).Replace("DONOTTRUNCTHISBOX", vbLf).TrimEnd()
                 infoBoxList(formNumber, ctr).Width = WizardPanel.Width - 25
 
                 ' GetLineFromCharIndex is zero-based, so a one-line box gets exactly 30 pixels and
@@ -238,6 +238,7 @@ Public Class wizard
             If verboseEnabled = True Then
                 richTextBoxList(formNumber, ctr).Text += longDescList(formNumber, ctr)
             End If
+            richTextBoxList(formNumber, ctr).Text = richTextBoxList(formNumber, ctr).Text.Replace("DONOTTRUNCTHISBOX", vbLf).TrimEnd()
 
             If ctlList(formNumber, ctr).Enabled = False Then
                 richTextBoxList(formNumber, ctr).Text = "Not applicable."
@@ -577,6 +578,20 @@ Public Class wizard
     Sub wizardPanelRedraw()
         returnControls(formNumber)
         loadWizardPage(formNumber, currentPage)
+    End Sub
+
+    ''' <summary>
+    ''' Draws the eight bars, forms 0 to 3 on the top row and 4 to 7 below, each filled to its
+    ''' progressBarWidth. The outline rectangles are kept for the mouse handlers.
+    ''' </summary>
+    Private Sub progressPanelPaint(ByVal sender As Object, ByVal e As PaintEventArgs)
+        For tempIterator = 0 To 7
+            progressBarRectangle(tempIterator) = New Rectangle(progressBarBorder + (tempIterator Mod 4) * (progressBarWidthTotal + progressBarBorder * 2),
+                                                               progressBarBorder + (tempIterator \ 4) * (progressBarHeight + progressBarBorder * 2),
+                                                               progressBarWidthTotal, progressBarHeight)
+            e.Graphics.FillRectangle(progressBarFillColor(tempIterator), progressBarRectangle(tempIterator).X, progressBarRectangle(tempIterator).Y, CInt(progressBarWidth(tempIterator)), progressBarHeight)
+            e.Graphics.DrawRectangle(progressBarOutlineColor(tempIterator), progressBarRectangle(tempIterator))
+        Next
     End Sub
 
     Private Sub progressPanelMouseDown(sender As Object, e As MouseEventArgs) Handles ProgressPanel.MouseDown

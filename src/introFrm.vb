@@ -1,0 +1,3 @@
+Public Class introFrm
+
+End Class
