@@ -9,7 +9,7 @@ Public Class frmRetire
         InitializeComponent()
         ' The results grid is ReportPrinter's, so what the planner shows is what it prints.
         ReportGrid.Location = New Point(12, 59)
-        ReportGrid.Size = New Size(560, 190)
+        ReportGrid.Size = New Size(ClientSize.Width - 24, ClientSize.Height - 71)
         ReportGrid.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         ReportGrid.ReadOnly = True
         ReportGrid.AllowUserToAddRows = False

@@ -16,6 +16,7 @@ Module Ui
     ''' </summary>
     Public Sub freshForms()
         ReportGrid.Parent = Nothing
+        ReportGrid.Rows.Clear()
         For Each formProperty In Forms.GetType().GetProperties()
             formProperty.SetValue(Forms, Nothing)
         Next
