@@ -28,6 +28,16 @@ Public Class FrontPageTests
     End Sub
 
     <Fact>
+    Public Sub closingThePlannerEndsTheProgram()
+        front.Show()
+        Forms.frmRetire.Show()
+        ' Closing disposes what is on the planner; the results grid serves the other tests.
+        ReportGrid.Parent = Nothing
+        Forms.frmRetire.Close()
+        Assert.True(front.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub trialAsksFirstAndThenStopsAtTheHiddenRegistryKey()
         front.Show()
         Using closer As New ModalCloser("Yes")
