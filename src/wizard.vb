@@ -148,7 +148,7 @@ Public Class wizard
         ' page. With breaks {-1, 3, 7}, page 0 is slots 0..3, page 1 is slots 4..7, and the last
         ' page index is Count - 2 = 1.
         breakList(formNumber).Add(-1)
-        Dim overrideChar As String = "DONOTTRUNCTHISBOX"
+        Dim overrideChar As String = vbLf
         For Each helpEntry In helpEntries(formNumber)
             If helpEntry.StartsWith("//") Then
                 'Comment; do nothing.
@@ -156,8 +156,8 @@ Public Class wizard
                 tempIterator += 1
             ElseIf helpEntry.Contains("<ss_info>") Then
                 ' Text accumulates with +=, so several lines for one slot are joined. Every info,
-                ' description and long-description line ends with the marker, which loadWizardPage
-                ' turns into a line break; titles do not get it.
+                ' description and long-description line ends with a line break, but titles do not.
+                ' loadWizardPage trims the last one.
                 infoList(formNumber, tempIterator) += helpEntry.Replace("<ss_info>", String.Empty) + overrideChar
             ElseIf helpEntry.Contains("<ss_title>") Then
                 titleList(formNumber, tempIterator) += helpEntry.Replace("<ss_title>", String.Empty)
@@ -195,7 +195,7 @@ Public Class wizard
                 infoBoxList(formNumber, ctr) = New RichTextBox
                 AddHandler infoBoxList(formNumber, ctr).LinkClicked, AddressOf OpenLink
                 WizardPanel.Controls.Add(infoBoxList(formNumber, ctr))
-                infoBoxList(formNumber, ctr).Text = infoList(formNumber, ctr).Replace("DONOTTRUNCTHISBOX", vbLf).TrimEnd()
+                infoBoxList(formNumber, ctr).Text = infoList(formNumber, ctr).TrimEnd()
                 infoBoxList(formNumber, ctr).Width = WizardPanel.Width - 25
 
                 ' GetLineFromCharIndex is zero-based, so a one-line box gets exactly 30 pixels and
@@ -238,7 +238,7 @@ Public Class wizard
             If verboseEnabled = True Then
                 richTextBoxList(formNumber, ctr).Text += longDescList(formNumber, ctr)
             End If
-            richTextBoxList(formNumber, ctr).Text = richTextBoxList(formNumber, ctr).Text.Replace("DONOTTRUNCTHISBOX", vbLf).TrimEnd()
+            richTextBoxList(formNumber, ctr).Text = richTextBoxList(formNumber, ctr).Text.TrimEnd()
 
             If ctlList(formNumber, ctr).Enabled = False Then
                 richTextBoxList(formNumber, ctr).Text = "Not applicable."
@@ -647,7 +647,9 @@ Public Class wizard
     End Sub
 
     Private Sub wizard_formClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        'Override the X button.  Treat it just like the return button.
+        'Override the X button.  Treat it just like the return button.  Other closes, such as a
+        'shutdown or an application exit, go ahead.
+        If e.CloseReason <> CloseReason.UserClosing Then Return
         e.Cancel = True
         returnAction()
     End Sub
