@@ -90,8 +90,7 @@ Public Class wizard
                     'When a relevant control is located, collect its properties and
                     'store them in an array for later retrieval when exiting the form.
 
-                    Dim currentLocation As Point = ctl.Location
-                    originLocation(tempFormIterator, formControlCounter) = currentLocation
+                    originLocation(tempFormIterator, formControlCounter) = ctl.Location
                     originParent(tempFormIterator, formControlCounter) = ctl.Parent
                     ctlList(tempFormIterator, formControlCounter) = ctl
                     originTabIndex(tempFormIterator, formControlCounter) = ctl.TabIndex
@@ -400,17 +399,14 @@ Public Class wizard
     ''' </summary>
     Private Sub wizard_resize(sender As Object, e As EventArgs) Handles MyBase.ResizeEnd
         ProgressPanel.Invalidate()
-        Dim currentBox, currentInfoBox As RichTextBox
-        For Each richTextBox In richTextBoxList
-            currentBox = CType(richTextBox, RichTextBox)
-            If (Not currentBox Is Nothing) Then
-                currentBox.Width = WizardPanel.Width - 25
+        For Each descriptionBox In richTextBoxList
+            If descriptionBox IsNot Nothing Then
+                descriptionBox.Width = WizardPanel.Width - 25
             End If
         Next
         For Each infoBox In infoBoxList
-            currentInfoBox = CType(infoBox, RichTextBox)
-            If (Not currentInfoBox Is Nothing) Then
-                currentInfoBox.Width = WizardPanel.Width - 25
+            If infoBox IsNot Nothing Then
+                infoBox.Width = WizardPanel.Width - 25
             End If
         Next
     End Sub
