@@ -35,7 +35,7 @@ Public Class wizard
     Dim progressBarBorder As Integer 'Border for the progress rectangles.
     Dim progressBarWidthTotal As Integer 'The total allowable width of the progress bars.
     Dim progressBarHeight As Integer 'Height of the progress bars (only adjustable in code).
-    Dim progressBarRectangle(7) As Rectangle
+    Dim progressBarRectangle(numberOfForms - 1) As Rectangle
     Public progressBarWidth = {0, 0, 0, 0, 0, 0, 0, 0} 'Holds the size of each progress bar
     Public outlinePassiveColor As Pen = Pens.Gray
     Public outlineActiveColor As Pen = Pens.LightGreen
@@ -79,7 +79,7 @@ Public Class wizard
     ''' </summary>
     Sub indexControls()
         Dim currentForm As Form = AppForms.getWizard.getHomePage
-        For tempFormIterator = 0 To 7
+        For tempFormIterator = 0 To numberOfForms - 1
             Dim formControlCounter = 0
             currentForm = dM.numberToForm(tempFormIterator)
             Dim ctl As Control
@@ -103,7 +103,7 @@ Public Class wizard
     End Sub
 
     Sub processHelpFile()
-        For tempFormIterator = 0 To 7
+        For tempFormIterator = 0 To numberOfForms - 1
             Dim helpDataAll() As String
             Select Case tempFormIterator
                 Case 0
@@ -303,8 +303,8 @@ Public Class wizard
 
         ' All bars are reset to the default colors first, so only the current form's bar stays
         ' highlighted. formNumber must be 0 to 7 for these eight-entry arrays.
-        Array.Copy(progressBarFillDefault, progressBarFillColor, 8)
-        Array.Copy(progressBarOutlineDefault, progressBarOutlineColor, 8)
+        Array.Copy(progressBarFillDefault, progressBarFillColor, numberOfForms)
+        Array.Copy(progressBarOutlineDefault, progressBarOutlineColor, numberOfForms)
         progressBarFillColor(formNumber) = progressBarFillActiveColor
         progressBarOutlineColor(formNumber) = outlineActiveColor
         ProgressPanel.Invalidate()
@@ -581,7 +581,7 @@ Public Class wizard
     ''' progressBarWidth. The outline rectangles are kept for the mouse handlers.
     ''' </summary>
     Private Sub progressPanelPaint(ByVal sender As Object, ByVal e As PaintEventArgs)
-        For tempIterator = 0 To 7
+        For tempIterator = 0 To numberOfForms - 1
             progressBarRectangle(tempIterator) = New Rectangle(progressBarBorder + (tempIterator Mod 4) * (progressBarWidthTotal + progressBarBorder * 2),
                                                                progressBarBorder + (tempIterator \ 4) * (progressBarHeight + progressBarBorder * 2),
                                                                progressBarWidthTotal, progressBarHeight)
