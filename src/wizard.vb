@@ -147,7 +147,7 @@ Public Class wizard
         ' page. With breaks {-1, 3, 7}, page 0 is slots 0..3, page 1 is slots 4..7, and the last
         ' page index is Count - 2 = 1.
         breakList(formNumber).Add(-1)
-        Dim overrideChar As String = vbLf
+        Dim lineEnd As String = vbLf
         For Each helpEntry In helpEntries(formNumber)
             If helpEntry.StartsWith("//") Then
                 'Comment; do nothing.
@@ -157,17 +157,17 @@ Public Class wizard
                 ' Text accumulates with +=, so several lines for one slot are joined. Every info,
                 ' description and long-description line ends with a line break, but titles do not.
                 ' loadWizardPage trims the last one.
-                infoList(formNumber, tempIterator) += helpEntry.Replace("<ss_info>", String.Empty) + overrideChar
+                infoList(formNumber, tempIterator) += helpEntry.Replace("<ss_info>", String.Empty) + lineEnd
             ElseIf helpEntry.Contains("<ss_title>") Then
                 titleList(formNumber, tempIterator) += helpEntry.Replace("<ss_title>", String.Empty)
             ElseIf helpEntry.Contains("<ss_longDesc>") Then
-                longDescList(formNumber, tempIterator) += helpEntry.Replace("<ss_longDesc>", String.Empty) + overrideChar
+                longDescList(formNumber, tempIterator) += helpEntry.Replace("<ss_longDesc>", String.Empty) + lineEnd
             ElseIf helpEntry.Contains("<ss_break>") Then
                 breakList(formNumber).Add(tempIterator)
             ElseIf helpEntry = String.Empty Then
                 'Do not add shortDesc entry
             Else
-                descList(formNumber, tempIterator) += helpEntry + overrideChar
+                descList(formNumber, tempIterator) += helpEntry + lineEnd
 
             End If
         Next
@@ -184,7 +184,7 @@ Public Class wizard
             End If
         End If
         Dim ctr As Integer = breakList(formNumber).Item(pageToLoad) + 1
-        Dim controlScale As Boolean = True
+        Dim skipPage As Boolean = True
         ' The end bound reads currentPage, not pageToLoad. Every caller sets currentPage to the
         ' page being loaded before calling. The loop also stops at the first empty slot.
         Do Until ctlList(formNumber, ctr) Is Nothing Or ctr > breakList(formNumber).Item(currentPage + 1)
@@ -267,11 +267,11 @@ Public Class wizard
                 richTextBoxList(formNumber, ctr).Visible = True
             End If
 
-            'Set controlScale to false if the control is visible.  This will disable
+            'Set skipPage to false if the control is visible.  This will disable
             'the redirect to the next page at the end of the routine.
 
             If ctlList(formNumber, ctr).Visible = True And ctlList(formNumber, ctr).Enabled = True Then
-                controlScale = False
+                skipPage = False
             End If
 
             ' Only the last radio button in a run shows its description, so a group of options
@@ -336,12 +336,12 @@ Public Class wizard
         End If
 
         ' This must be the final step, since it can load another page in place of this one.
-        redirectCheck(controlScale)
+        redirectCheck(skipPage)
 
     End Sub
 
-    Sub redirectCheck(ByVal controlScale As Boolean)
-        If controlScale Then
+    Sub redirectCheck(ByVal skipPage As Boolean)
+        If skipPage Then
             If pageDirection = "forward" Then
                 forwardAction()
             Else
@@ -389,7 +389,7 @@ Public Class wizard
         AppForms.getWizard.getMainMenu.Visible = True
     End Sub
 
-    Private Sub wizardPanel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub wizard_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
 
     End Sub
 
